@@ -70,7 +70,7 @@ Partial Class admin_default
         Dim strDatabaseName As String = ""
         Dim UsersDataTable As New DataTable
         Dim UsersDataRow As DataRow
-        Dim myOleDbConnectionStringBuilder As SqlConnectionStringBuilder
+        Dim mySqlConnectionStringBuilder As SqlConnectionStringBuilder
 
         BuildNoLabel.Text = Session("BuildNo")
         BrowserBuildNo.Text = Session("BrowserBuildNo")
@@ -93,8 +93,8 @@ Partial Class admin_default
 
         WebServerName.Text = Dns.GetHostName.ToString
 
-        myOleDbConnectionStringBuilder = New SqlConnectionStringBuilder(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
-        DatabaseServerName.Text = myOleDbConnectionStringBuilder.DataSource
+        mySqlConnectionStringBuilder = New SqlConnectionStringBuilder(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
+        DatabaseServerName.Text = mySqlConnectionStringBuilder.DataSource
 
         UsersDataTable = Common.QueryStatistics()
 
