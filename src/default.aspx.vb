@@ -67,7 +67,6 @@ Partial Class admin_default
 
     Sub PopulateFields()
 
-        Dim strDatabaseName As String = ""
         Dim UsersDataTable As New DataTable
         Dim UsersDataRow As DataRow
         Dim mySqlConnectionStringBuilder As SqlConnectionStringBuilder
@@ -91,7 +90,7 @@ Partial Class admin_default
             AuthenticationModel.Text = "Forms-Based Authentication"
         End If
 
-        WebServerName.Text = Dns.GetHostName.ToString
+        WebServerName.Text = Dns.GetHostName
 
         mySqlConnectionStringBuilder = New SqlConnectionStringBuilder(ConfigurationManager.ConnectionStrings("PasswordstateConnectionString").ConnectionString)
         DatabaseServerName.Text = mySqlConnectionStringBuilder.DataSource
@@ -120,8 +119,7 @@ Partial Class admin_default
         EnableMaintenanceModeDiv.Visible = True
 
         ' This runs the client function of that name once the postback response loads.
-        Dim strJavascript As String = "disableMainenanceMode();"
-        ScriptManager.RegisterStartupScript(Me, [GetType](), "AnyTitle", strJavascript.ToString, True)
+        ScriptManager.RegisterStartupScript(Me, [GetType](), "AnyTitle", "disableMainenanceMode();", True)
 
     End Sub
 
